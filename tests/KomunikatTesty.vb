@@ -1,12 +1,13 @@
 Public Class KomunikatTesty
     <Fact>
     Public Sub Komunikat_Pokazuje_Tresc_I_Zwraca_OK_Lub_Cancel()
-        Dim Tekst As String = "", Przyciski As String = "", Tlo As Integer, Ikona As Boolean
+        Dim Tekst As String = "", Przyciski As String = "", Tlo As Integer, Ikona, W_Oknie As Boolean
         Obsluz_Komunikaty(Sub(f)
                               Tekst = f.TextBox1.Text
                               Przyciski = f.OK_Button.Text & f.OK_Button.Visible & f.Cancel_Button.Text & f.Cancel_Button.Visible
                               Tlo = Kolor_Tla(f)
                               Ikona = f.PictureBox1.Image IsNot Nothing
+                              W_Oknie = {f.OK_Button, f.Cancel_Button}.All(Function(b) f.ClientRectangle.Contains(f.RectangleToClient(b.RectangleToScreen(b.ClientRectangle))))
                               f.OK_Button.PerformClick()
                           End Sub,
                           Sub(f) f.Cancel_Button.PerformClick())
@@ -17,6 +18,7 @@ Public Class KomunikatTesty
         Assert.Equal("TakTrueNieTrue", Przyciski)
         Assert.Equal(Color.Red.ToArgb(), Tlo)
         Assert.True(Ikona)
+        Assert.True(W_Oknie)
     End Sub
 
     <Fact>
