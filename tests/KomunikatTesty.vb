@@ -36,7 +36,7 @@ Public Class KomunikatTesty
     End Sub
 
     <Fact>
-    Public Sub Okno_Ma_Co_Najmniej_400x200_I_Rosnie_Z_Tekstem()
+    Public Sub Load_Ustala_Rozmiar_Okna_I_Podswietlenie_Przyciskow()
         Dim Rozmiary As New List(Of Size), Etykiety As New List(Of Size), Wyglad As FlatStyle
         Dim Zapisz As Action(Of Form_Komunikat) = Sub(f)
                                                       Rozmiary.Add(f.Size)
