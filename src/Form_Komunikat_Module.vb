@@ -88,5 +88,6 @@ Public Module Form_Komunikat_Module
         ' Modal call. It returns OK only from the OK button, and Cancel from the Cancel button,
         ' the envelope or the close box.
         Komunikat = Form.ShowDialog
+        Form.Dispose()
     End Function
 End Module
