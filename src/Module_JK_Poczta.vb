@@ -17,8 +17,9 @@ Public Module Module_JK_Poczta
                 Wiadomosc.Subject = _Temat
                 Wiadomosc.Body = _Tresc
                 Wiadomosc.IsBodyHtml = _Html
-                Dim Klient As New System.Net.Mail.SmtpClient()
-                Klient.Send(Wiadomosc)
+                Using Klient As New System.Net.Mail.SmtpClient()
+                    Klient.Send(Wiadomosc)
+                End Using
             End Using
         Catch ex As Exception
             Komunikat("Czerwone", "ICO_Uwaga", "Uwaga", "Nie udało się wysłać poczty !||" & ex.Message, "", "", "", "ICO_OK", False)
