@@ -34,11 +34,10 @@ Public Class Form_Logowanie
     End Sub
 
     Private Sub Button_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_OK.Click
-        Dim Gas As String = "*"
         Dim Tabela_Operatorzy As String = pom_shema & ".JK_Operatorzy"
         ' Quotes are doubled because both values are spliced into the filter text. Operator is
         ' matched case-insensitively, and the stored Haslo must be in the form JK_Kr produces.
-        Dim Dane1 As DataTable = Tabela_Select(Gas, Tabela_Operatorzy, "Aplikacja ='" & _
+        Dim Dane1 As DataTable = Tabela_Select("*", Tabela_Operatorzy, "Aplikacja ='" & _
                                                Logowanie_Aplikacja & "' and { fn UCASE(Operator) } ='" & _
                                                TextBox_Operator.Text.Trim.ToUpper.Replace("'", "''") & "' and Haslo='" & _
                                                JK_Kr(TextBox_Haslo.Text.Trim, True, "").Replace("'", "''") & "'", "", False)
